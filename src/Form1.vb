@@ -33,16 +33,23 @@ Public Class Form1
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
 
-        ' CInt throws on empty or non-numeric text and rounds decimals to even, so "12.5" writes
-        ' variable 12.
-        WriteString(CInt(TextBox2.Text), TextBox3.Text)
+        ' CInt rounds decimals to even, so "12.5" writes variable 12.
+        If (IsNumeric(TextBox2.Text)) Then
+            WriteString(CInt(TextBox2.Text), TextBox3.Text)
+        Else
+            MessageBox.Show("Invalid variable ID")
+        End If
 
     End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
 
         ' Reads the same id box that Write uses.
-        MessageBox.Show(ReadString(CInt(TextBox2.Text)))
+        If (IsNumeric(TextBox2.Text)) Then
+            MessageBox.Show(ReadString(CInt(TextBox2.Text)))
+        Else
+            MessageBox.Show("Invalid variable ID")
+        End If
 
     End Sub
 

@@ -87,11 +87,11 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
-    Sub EmptyIdThrowsOnWriteAndRead()
+    Sub EmptyIdIsReportedOnWriteAndRead()
         Using form = Shown()
             form.Controls("TextBox2").Text = ""
-            Assert.Throws(Of InvalidCastException)(Sub() Click(form, "Button2"))
-            Assert.Throws(Of InvalidCastException)(Sub() Click(form, "Button3"))
+            Assert.Equal("Invalid variable ID", MessageOf(form, "Button2"))
+            Assert.Equal("Invalid variable ID", MessageOf(form, "Button3"))
         End Using
     End Sub
 
